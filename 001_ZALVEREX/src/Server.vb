@@ -33,14 +33,14 @@ Public Class Server : Implements IObserver
         Dim channel As TcpChannel
         channel = New TcpChannel(My.Settings.Port)
 
-        ChannelServices.RegisterChannel(channel, True)
+        ChannelServices.RegisterChannel(channel, False)
 
         RemotingConfiguration.RegisterWellKnownServiceType(GetType(RemoteableObject.MyRemotableObject), My.Settings.ServiceName, WellKnownObjectMode.Singleton)
 
         Dim observer As IObserver = Me
         Cache.Attach(observer)
 
-        Me.Hide()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         Me.Visible = False
 
         T1.AutoReset = True
@@ -320,7 +320,7 @@ Public Class Server : Implements IObserver
     ''' <param name="Identifier"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ListDBs(Optional ByVal Identifier As String = "") As List(Of String)
+    Public Function ListDBs(Optional ByVal Identifier As String = "") As List(Of String) Implements IObserver.ListDBs
         Dim result As New List(Of String)
         SyncLock (tas)
             Using t As New ZALVEREX.MyLocalDataTableAdapters.IndexTableAdapter
@@ -344,7 +344,7 @@ Public Class Server : Implements IObserver
     ''' <param name="Identifier"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ListPrivateValues(ByVal Identifier As Guid, Optional ByVal Name As String = "") As Dictionary(Of String, String)
+    Public Function ListPrivateValues(ByVal Identifier As Guid, Optional ByVal Name As String = "") As Dictionary(Of String, String) Implements IObserver.ListPrivateValues
         Dim result As New Dictionary(Of String, String)
         SyncLock (tas)
             Using t As New ZALVEREX.MyLocalDataTableAdapters.PrivateSettingsTableAdapter
@@ -368,7 +368,7 @@ Public Class Server : Implements IObserver
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ListValues(Optional ByVal Name As String = "") As Dictionary(Of String, String)
+    Public Function ListValues(Optional ByVal Name As String = "") As Dictionary(Of String, String) Implements IObserver.ListValues
         Dim result As New Dictionary(Of String, String)
         SyncLock (tas)
             Using t As New ZALVEREX.MyLocalDataTableAdapters.SettingsTableAdapter

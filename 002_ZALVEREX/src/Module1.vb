@@ -39,12 +39,12 @@ Module Module1
 Main:
         _stay = False
 
-        ' When the first argument equals this fixed token, the whole command-line array goes to
-        ' Run, and its result becomes the exit code. Any exception is printed, and End terminates
-        ' the process.
-        If TEXT = "4as86d49egf4w65sdf13sd2f1s32f1sd" Then
+        ' When the first argument equals this fixed token (TEXT is upper-cased), the arguments after
+        ' it go to Run, and its result becomes the exit code. Any exception is printed, and End
+        ' terminates the process.
+        If TEXT = "4as86d49egf4w65sdf13sd2f1s32f1sd".ToUpper Then
             Try
-                Return Run(args)
+                Return Run(args.Skip(2).ToArray)
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
                 Console.WriteLine(ex.StackTrace)
