@@ -41,7 +41,8 @@ Public Class ConsoleTests
 
     <Fact>
     Public Sub ConnectsShowsTheStateAndCloses()
-        Dim output = Prompt("CON localhost", "STATE", "CLOSE", "CON localhost 1", "LCON 12345", "STATE")
+        Dim output = Prompt("STATE", "CON localhost", "STATE", "CLOSE", "CON localhost 1", "LCON 12345", "STATE")
+        Assert.StartsWith("Command: Connected with localhost:12345", output)
         Assert.Equal(2, output.Split({"Connection established!"}, StringSplitOptions.None).Length - 1)
         Assert.Contains("Connected with localhost:12345", output)
         Assert.Contains("Connection closed!", output)
@@ -113,5 +114,12 @@ Public Class ConsoleTests
         Assert.Contains("Connection established!", connected.Output)
         Assert.Equal(3, RunConsole(_folder, "", Token, "CON", "localhost", "1").ExitCode)
         Assert.Equal(1, RunConsole(_folder, "", Token, "GET").ExitCode)
+
+        Assert.Equal(0, RunConsole(_folder, "", Token, "SET", _unique, "Welcome", "back").ExitCode)
+        Dim value = RunConsole(_folder, "", Token, "GET", _unique)
+        Assert.Equal(0, value.ExitCode)
+        Assert.Contains("Result: Welcome back", value.Output)
+        Assert.Equal(0, RunConsole(_folder, "", Token, "DBCREATE", _unique).ExitCode)
+        Assert.Equal(6, RunConsole(_folder, "", Token, "DBGET", _unique).ExitCode)
     End Sub
 End Class

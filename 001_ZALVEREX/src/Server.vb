@@ -311,6 +311,7 @@ Public Class Server : Implements IObserver
 
 #Region " Lists "
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
+        NotifyIcon1.Visible = False
         Me.Close()
     End Sub
 

@@ -17,6 +17,14 @@ Namespace Interop
         Public Property ConnectedServerPort As Integer
 
         ''' <summary>
+        ''' Connects to the local service on the default port, as LCON does; where nothing answers there,
+        ''' the client stays unconnected
+        ''' </summary>
+        Public Sub New()
+            Connect("localhost", 12345)
+        End Sub
+
+        ''' <summary>
         ''' Answers False when the server can't be reached or refuses the user
         ''' </summary>
         Public Function Connect(ByVal server As String, ByVal port As Integer) As Boolean
