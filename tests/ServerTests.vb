@@ -144,7 +144,7 @@ Public Class ServerTests
         Dim token = Login()
         remote.SetValue(token, "a" & _unique & "z", "1")
         remote.SetValue(token, "b" & _unique, "2")
-        remote.SetValue(token, "c" & _unique.Substring(1), "3")
+        remote.SetValue(token, "g" & _unique.Substring(1), "3")
         Dim id = Guid.Parse(remote.GetDB("a" & _unique, True))
         remote.GetDB("b" & _unique & "z", True)
         remote.SetPrivateValue(token, id, "x" & _unique, "4")
