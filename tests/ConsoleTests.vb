@@ -33,10 +33,13 @@ Public Class ConsoleTests
     <Fact>
     Public Sub PromptRunsCommandsAndChainsStopAtTheFirstFailure()
         Dim output = Prompt("LCON", "SET " & _unique & " 1 AND GET " & _unique,
-                            "GET " & _unique & "x && SET " & _unique & "y 2", "GET " & _unique & "y")
+                            "GET " & _unique & "x && SET " & _unique & "y 2", "GET " & _unique & "y",
+                            "SET " & _unique & "z candy and GET " & _unique & "z")
         Assert.Contains("Result: 1", output)
+        Assert.Contains("Result: candy", output)
         Assert.DoesNotContain("Result: 2", output)
         Assert.Equal(2, output.Split({"Query failed!"}, StringSplitOptions.None).Length - 1)
+        Assert.Equal(0, RunConsole(_folder, "LCON" & vbLf).ExitCode)
     End Sub
 
     <Fact>
@@ -113,6 +116,7 @@ Public Class ConsoleTests
         Assert.Equal(0, connected.ExitCode)
         Assert.Contains("Connection established!", connected.Output)
         Assert.Equal(3, RunConsole(_folder, "", Token, "CON", "localhost", "1").ExitCode)
+        Assert.Equal(1, RunConsole(_folder, "", Token, "CON", "localhost", "x").ExitCode)
         Assert.Equal(1, RunConsole(_folder, "", Token, "GET").ExitCode)
 
         Assert.Equal(0, RunConsole(_folder, "", Token, "SET", _unique, "Welcome", "back").ExitCode)

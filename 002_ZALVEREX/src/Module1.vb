@@ -40,15 +40,15 @@ Main:
         _stay = False
 
         ' When the first argument equals this fixed token (TEXT is upper-cased), the arguments after
-        ' it go to Run, and its result becomes the exit code. Any exception is printed, and End
-        ' terminates the process.
+        ' it go to Run, and its result becomes the exit code. Any exception is printed, and the
+        ' exit code is 1.
         If TEXT = "4as86d49egf4w65sdf13sd2f1s32f1sd".ToUpper Then
             Try
                 Return Run(args.Skip(2).ToArray)
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
                 Console.WriteLine(ex.StackTrace)
-                End
+                Return 1
             End Try
         ElseIf File.Exists(TEXT) Then
             ' The final True lets a byte order mark override the default ANSI code page.
@@ -65,7 +65,7 @@ Main:
                     If Not String.IsNullOrWhiteSpace(line) AndAlso "stay".StartsWith(line.ToLower) Then
                         _stay = True
                         TEXT = "0"
-                    ElseIf "if".StartsWith(line.ToLower) AndAlso line.ToLower.Contains("then") Then
+                    ElseIf line.ToLower.StartsWith("if") AndAlso line.ToLower.Contains("then") Then
                         liner3 = line.Substring(2).Trim
 
                         liner2 = Regex.Split(liner3, "then", RegexOptions.IgnoreCase)(0)
@@ -112,7 +112,8 @@ EndCode:
 
             While prompt
                 Console.Write("Command: ")
-                line = Console.ReadLine()
+                ' At the end of the input ReadLine returns Nothing, which counts as exit.
+                line = If(Console.ReadLine(), "exit")
 
                 parts.Clear()
 
@@ -121,8 +122,8 @@ EndCode:
                         Console.WriteLine("")
                     ElseIf "exit".StartsWith(line.ToLower) Then
                         prompt = False
-                    ElseIf line.ToUpper.Contains("AND") Then
-                        For Each liner1 In Regex.Split(line.Trim, "AND", RegexOptions.IgnoreCase)
+                    ElseIf Regex.IsMatch(line, "\bAND\b", RegexOptions.IgnoreCase) Then
+                        For Each liner1 In Regex.Split(line.Trim, "\bAND\b", RegexOptions.IgnoreCase)
                             Console.WriteLine("")
                             Console.WriteLine(liner1.Trim)
 
@@ -346,7 +347,7 @@ CheckStay:
                 ' This loop runs only for a command that is not spelled in full. An abbreviated
                 ' HELP with an argument loops once more to resolve that argument, then shows its
                 ' help and returns 1. For example, "HEL S" shows the help for SET.
-                If command = cHELP AndAlso args.Count > 1 Then
+                If command = cHELP AndAlso args.Count > 1 AndAlso Not ShowHelp_ Then
                     running = True
                     ShowHelp_ = True
                     command = args(1).ToUpper
@@ -561,7 +562,7 @@ CheckStay:
                     errorLevel = 0
                 End If
             Case cPDEL
-                If sql.DelPrivateValue(sql.GetDB(args(1), True), args(2)) Then
+                If sql.DelPrivateValue(sql.GetDB(args(1), False), args(2)) Then
                     errorLevel = 0
                 Else
                     errorLevel = 1
