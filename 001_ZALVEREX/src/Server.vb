@@ -22,14 +22,14 @@ Public Class Server : Implements IObserver
 #Region " Properties "
     Private _remotableObject As RemoteableObject.MyRemotableObject
     Private _authenticatedUsers As New Dictionary(Of String, DateTime)
-    Private WithEvents T1 As New Timers.Timer(30000)
+    Private WithEvents TokenTimer As New Timers.Timer(30000)
     Private _result As Boolean
     Private tas As New ZALVEREX.MyLocalDataTableAdapters.QueriesTableAdapter
 #End Region
 
 #Region " Form related "
     Delegate Sub SetTextFromUIThread(ByVal [text] As String)
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Server_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim channel As TcpChannel
         channel = New TcpChannel(My.Settings.Port)
 
@@ -37,14 +37,13 @@ Public Class Server : Implements IObserver
 
         RemotingConfiguration.RegisterWellKnownServiceType(GetType(RemoteableObject.MyRemotableObject), My.Settings.ServiceName, WellKnownObjectMode.Singleton)
 
-        Dim observer As IObserver = Me
-        Cache.Attach(observer)
+        Cache.Attach(Me)
 
         Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         Me.Visible = False
 
-        T1.AutoReset = True
-        T1.Start()
+        TokenTimer.AutoReset = True
+        TokenTimer.Start()
     End Sub
 #End Region
 
@@ -390,17 +389,17 @@ Public Class Server : Implements IObserver
 #End Region
 
 #Region " Timer "
-    Private Sub T1_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles T1.Elapsed
+    Private Sub TokenTimer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles TokenTimer.Elapsed
         SyncLock _authenticatedUsers
-            Dim al As New List(Of String)
+            Dim expired As New List(Of String)
             For Each au As KeyValuePair(Of String, DateTime) In _authenticatedUsers
                 Dim span = au.Value - DateTime.Now
                 If Math.Abs(span.TotalSeconds) > My.Settings.AuthenticationTimeout Then
-                    al.Add(au.Key)
+                    expired.Add(au.Key)
                 End If
             Next
 
-            For Each k In al
+            For Each k In expired
                 _authenticatedUsers.Remove(k)
             Next
         End SyncLock
