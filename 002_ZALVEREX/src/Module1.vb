@@ -16,22 +16,22 @@ Module Module1
     Dim _IgnoreStayOnExit As Boolean = False
 
     Function Main() As Integer
-        Dim TEXT As String
+        Dim firstArgument As String
 
         Dim args As String() = Environment.GetCommandLineArgs
 
         If args.Count = 2 Then
             ' The path is upper-cased as well, so the File.Exists test below depends on the file
             ' system ignoring case.
-            TEXT = args(1).ToUpper
+            firstArgument = args(1).ToUpper
         ElseIf args.Count > 2 Then
-            TEXT = args(1).ToUpper
+            firstArgument = args(1).ToUpper
             ' Any prefix of "true", such as "t", sets the flag.
             If "true".StartsWith(args(2).ToLower.Trim) Then
                 _IgnoreStayOnExit = True
             End If
         Else
-            TEXT = String.Empty
+            firstArgument = String.Empty
         End If
 
 ' Main is re-entered via GoTo from CheckStay. _stay is reset on every pass, so another pass
@@ -39,10 +39,10 @@ Module Module1
 Main:
         _stay = False
 
-        ' When the first argument equals this fixed token (TEXT is upper-cased), the arguments after
-        ' it go to Run, and its result becomes the exit code. Any exception is printed, and the
-        ' exit code is 1.
-        If TEXT = "4as86d49egf4w65sdf13sd2f1s32f1sd".ToUpper Then
+        ' When the first argument equals this fixed token (firstArgument is upper-cased), the
+        ' arguments after it go to Run, and its result becomes the exit code. Any exception is
+        ' printed, and the exit code is 1.
+        If firstArgument = "4as86d49egf4w65sdf13sd2f1s32f1sd".ToUpper Then
             Try
                 Return Run(args.Skip(2).ToArray)
             Catch ex As Exception
@@ -50,25 +50,25 @@ Main:
                 Console.WriteLine(ex.StackTrace)
                 Return 1
             End Try
-        ElseIf File.Exists(TEXT) Then
+        ElseIf File.Exists(firstArgument) Then
             ' The final True lets a byte order mark override the default ANSI code page.
-            Using Reader = New IO.StreamReader(TEXT, System.Text.Encoding.Default, True)
+            Using Reader = New IO.StreamReader(firstArgument, System.Text.Encoding.Default, True)
                 Dim line As String = String.Empty
-                Dim liner2 As String, liner3 As String, liner1 As String
+                Dim condition As String, afterIf As String, commandLine As String
 
                 While Not Reader.EndOfStream
                     line = Reader.ReadLine.Trim
 
-                    ' Any prefix of "stay", such as "st", counts. After the script ends, TEXT "0"
-                    ' makes the next pass fall through to the interactive prompt, unless a file
-                    ' named 0 exists.
+                    ' Any prefix of "stay", such as "st", counts. After the script ends,
+                    ' firstArgument "0" makes the next pass fall through to the interactive prompt,
+                    ' unless a file named 0 exists.
                     If Not String.IsNullOrWhiteSpace(line) AndAlso "stay".StartsWith(line.ToLower) Then
                         _stay = True
-                        TEXT = "0"
+                        firstArgument = "0"
                     ElseIf line.ToLower.StartsWith("if") AndAlso line.ToLower.Contains("then") Then
-                        liner3 = line.Substring(2).Trim
+                        afterIf = line.Substring(2).Trim
 
-                        liner2 = Regex.Split(liner3, "then", RegexOptions.IgnoreCase)(0)
+                        condition = Regex.Split(afterIf, "then", RegexOptions.IgnoreCase)(0)
                     ElseIf Not String.IsNullOrWhiteSpace(line) AndAlso Not line.StartsWith("#") Then
                         Console.WriteLine("")
                         Console.WriteLine(line.Trim)
@@ -85,12 +85,12 @@ Main:
                         End If
 
                         ' Text after # on a command line is dropped.
-                        liner1 = line.Split("#"c)(0)
+                        commandLine = line.Split("#"c)(0)
 
                         ' The script stops at the first command whose Run result is non-zero. Run
                         ' has no exception handler around it here, so an exception from Run leaves
                         ' Main.
-                        If Run(liner1.Split(" "c)) <> 0 Then
+                        If Run(commandLine.Split(" "c)) <> 0 Then
                             GoTo EndCode
                         End If
                     End If
@@ -103,19 +103,13 @@ EndCode:
             Dim line = String.Empty
             Dim prompt As Boolean = True
 
-            Dim parts As List(Of String)
-            Dim sb As StringBuilder
-            Dim liner2 As String
-            Dim liner1 As String
-            parts = New List(Of String)
-            sb = New StringBuilder
+            Dim ampersandPart As String
+            Dim andPart As String
 
             While prompt
                 Console.Write("Command: ")
                 ' At the end of the input ReadLine returns Nothing, which counts as exit.
                 line = If(Console.ReadLine(), "exit")
-
-                parts.Clear()
 
                 Try
                     If String.IsNullOrWhiteSpace(line.ToLower.Trim) Then
@@ -123,11 +117,11 @@ EndCode:
                     ElseIf "exit".StartsWith(line.ToLower) Then
                         prompt = False
                     ElseIf Regex.IsMatch(line, "\bAND\b", RegexOptions.IgnoreCase) Then
-                        For Each liner1 In Regex.Split(line.Trim, "\bAND\b", RegexOptions.IgnoreCase)
+                        For Each andPart In Regex.Split(line.Trim, "\bAND\b", RegexOptions.IgnoreCase)
                             Console.WriteLine("")
-                            Console.WriteLine(liner1.Trim)
+                            Console.WriteLine(andPart.Trim)
 
-                            If Not String.IsNullOrWhiteSpace(liner1.Trim.ToLower) AndAlso "exit".StartsWith(liner1.Trim.ToLower) Then
+                            If Not String.IsNullOrWhiteSpace(andPart.Trim.ToLower) AndAlso "exit".StartsWith(andPart.Trim.ToLower) Then
                                 prompt = False
                                 ' An exit inside a chain ends the prompt, and the remaining parts
                                 ' are not run.
@@ -135,21 +129,21 @@ EndCode:
                             End If
 
                             ' The rest of the chain is skipped once a part returns non-zero.
-                            If Run(liner1.Trim.Split(" "c)) <> 0 Then
+                            If Run(andPart.Trim.Split(" "c)) <> 0 Then
                                 GoTo Finish
                             End If
                         Next
                     ElseIf line.Contains("&&") Then
-                        For Each liner2 In Regex.Split(line.Trim, Regex.Escape("&&"), RegexOptions.IgnoreCase)
+                        For Each ampersandPart In Regex.Split(line.Trim, Regex.Escape("&&"), RegexOptions.IgnoreCase)
                             Console.WriteLine("")
-                            Console.WriteLine(liner2.Trim)
+                            Console.WriteLine(ampersandPart.Trim)
 
-                            If Not String.IsNullOrWhiteSpace(liner2.Trim.ToLower) AndAlso "exit".StartsWith(liner2.Trim.ToLower) Then
+                            If Not String.IsNullOrWhiteSpace(ampersandPart.Trim.ToLower) AndAlso "exit".StartsWith(ampersandPart.Trim.ToLower) Then
                                 prompt = False
                                 GoTo Finish
                             End If
 
-                            If Run(liner2.Trim.Split(" "c)) <> 0 Then
+                            If Run(ampersandPart.Trim.Split(" "c)) <> 0 Then
                                 GoTo Finish
                             End If
                         Next
@@ -195,62 +189,61 @@ CheckStay:
 
     ''' <summary>
     ''' Prints the syntax for one command. Any other value, including HELP, prints the overview.
-    ''' Chr(&amp;H22) is the double-quote character.
     ''' </summary>
     Private Sub ShowHelp(Command As String)
         Select Case Command
             Case cSET
-                Console.WriteLine("Syntax: {0}SET [Name] [Value]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}SET [Name] [Value]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cGET
-                Console.WriteLine("Syntax: {0}GET [Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}GET [Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cDEL
-                Console.WriteLine("Syntax: {0}DEL [Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}DEL [Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cPSET
-                Console.WriteLine("Syntax: {0}PSET [Identifier] [Name] [Value]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}PSET [Identifier] [Name] [Value]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cPGET
-                Console.WriteLine("Syntax: {0}PGET [Identifier] [Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}PGET [Identifier] [Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cPDEL
-                Console.WriteLine("Syntax: {0}PDEL [Identifier] [Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}PDEL [Identifier] [Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cCON
                 Console.WriteLine("Remote Service:")
-                Console.WriteLine("Syntax: {0}CON [ServerName or IP]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}CON [ServerName or IP]{0}", ControlChars.Quote)
                 Console.WriteLine("")
                 Console.WriteLine("Remote Service (Different Port):")
-                Console.WriteLine("Syntax: {0}CON [ServerName or IP] [Port]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}CON [ServerName or IP] [Port]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cLCON
                 Console.WriteLine("Local Service:")
-                Console.WriteLine("Syntax: {0}CON{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}CON{0}", ControlChars.Quote)
                 Console.WriteLine("")
                 Console.WriteLine("Local Service (Different Port):")
-                Console.WriteLine("Syntax: {0}CON [Port]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}CON [Port]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cDBGET
-                Console.WriteLine("Syntax: {0}DBGET [Identifier]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}DBGET [Identifier]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cDBCREATE
-                Console.WriteLine("Syntax: {0}DBCREATE [Identifier]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}DBCREATE [Identifier]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cDBDEL
-                Console.WriteLine("Syntax: {0}DBDEL [Identifier]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}DBDEL [Identifier]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cDBLIST
-                Console.WriteLine("Syntax: {0}DBLIST Optional:[Identifier]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}DBLIST Optional:[Identifier]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cLIST
-                Console.WriteLine("Syntax: {0}LIST Optional:[Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}LIST Optional:[Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case cPLIST
-                Console.WriteLine("Syntax: {0}PLIST [Identifier] Optional:[Name]{0}", Chr(&H22))
+                Console.WriteLine("Syntax: {0}PLIST [Identifier] Optional:[Name]{0}", ControlChars.Quote)
                 Console.WriteLine("")
             Case Else
-                Console.WriteLine("Syntax: {0}Command {1}Argumentlist{2}{0}", Chr(&H22), "{", "}")
+                Console.WriteLine("Syntax: {0}Command {1}Argumentlist{2}{0}", ControlChars.Quote, "{", "}")
                 Console.WriteLine("")
                 Console.WriteLine("Commands:")
                 Console.WriteLine(cCON)
@@ -298,7 +291,7 @@ CheckStay:
                 Console.WriteLine(cCLS)
                 Console.WriteLine("Clears the Screen")
                 Console.WriteLine("")
-                Console.WriteLine("For detailed help, use the Command: {0}[CommandName]{0}", Chr(&H22))
+                Console.WriteLine("For detailed help, use the Command: {0}[CommandName]{0}", ControlChars.Quote)
                 Console.WriteLine("")
                 Console.WriteLine("")
         End Select
@@ -319,22 +312,22 @@ CheckStay:
 
         Dim command As String = args(0).ToUpper
 
-        Dim regexWasNecessary = True
+        Dim unknownCommand = True
         Dim errorLevel As Integer = 0
         Dim running As Boolean = True
-        Dim ShowHelp_ = False
+        Dim showArgumentHelp = False
 
         ' Full command names skip resolution.
         If Not Commands.Contains(command) Then
             While running
-                regexWasNecessary = True
+                unknownCommand = True
 
                 ' An abbreviation resolves to the first entry in Commands that starts with it, so
                 ' the list order decides ties. For example, "D" becomes DEL rather than DBDEL,
                 ' "CL" becomes CLOSE rather than CLS, and "L" becomes LIST rather than LCON.
-                ' regexWasNecessary stays True only when nothing matched.
+                ' unknownCommand stays True only when nothing matched.
                 If Not String.IsNullOrWhiteSpace(command.Trim) AndAlso Commands.FirstOrDefault(Function(s) s.StartsWith(command)) <> "" Then
-                    regexWasNecessary = False
+                    unknownCommand = False
 
                     For Each val As String In Commands
                         If val.StartsWith(command) Then
@@ -347,9 +340,9 @@ CheckStay:
                 ' This loop runs only for a command that is not spelled in full. An abbreviated
                 ' HELP with an argument loops once more to resolve that argument, then shows its
                 ' help and returns 1. For example, "HEL S" shows the help for SET.
-                If command = cHELP AndAlso args.Count > 1 AndAlso Not ShowHelp_ Then
+                If command = cHELP AndAlso args.Count > 1 AndAlso Not showArgumentHelp Then
                     running = True
-                    ShowHelp_ = True
+                    showArgumentHelp = True
                     command = args(1).ToUpper
                 ElseIf command = cHELP Then
                     ShowHelp(command)
@@ -359,7 +352,7 @@ CheckStay:
 
                     ' An unresolved command shows the general overview, because ShowHelp falls to
                     ' Case Else.
-                    If regexWasNecessary OrElse ShowHelp_ Then
+                    If unknownCommand OrElse showArgumentHelp Then
                         ShowHelp(command)
                         Return 1
                     End If
@@ -635,12 +628,12 @@ CheckStay:
 
                 If args.Count < 2 Then
 
-                    For Each kvp In sql.ListDBs("")
-                        Console.WriteLine(kvp)
+                    For Each identifier In sql.ListDBs("")
+                        Console.WriteLine(identifier)
                     Next
                 Else
-                    For Each kvp In sql.ListDBs(args(1))
-                        Console.WriteLine(kvp)
+                    For Each identifier In sql.ListDBs(args(1))
+                        Console.WriteLine(identifier)
                     Next
                 End If
 
